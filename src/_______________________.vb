@@ -1,9 +1,6 @@
 Partial Public Class frmВводЛлот
     Inherits System.Windows.Forms.Form
 
-    Public aukDate As String
-    Public aukLes As String
-
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim strError As String = m_Save()
 
