@@ -67,20 +67,20 @@ Partial Public Class frmВводЛлот
                     Dim ДанныеЯчейки_СуммаОбъем As String = ""
                     ДанныеЯчейки_СуммаОбъем = dtGrid.Rows(e.RowIndex).Cells("СуммаОбъем").Value.ToString
 
-                    ' A non-empty СуммаОбъем groups rows. Their volumes are summed, and the sum is
-                    ' written to the first grid row with the same key. The key is a Like pattern,
-                    ' so * ? # [ ] in it act as wildcards.
+                    ' A non-empty СуммаОбъем groups rows. The first grid row with the same key is
+                    ' their subtotal row: the volumes of the other rows are summed into it. The key
+                    ' is a Like pattern, so * ? # [ ] in it act as wildcards.
                     If ДанныеЯчейки_СуммаОбъем <> "" Then
 
                         Dim objectCell2 As Decimal = Nothing
+                        Dim Номер_Строки_Строчный = (From r As DataGridViewRow In dtGrid.Rows Where r.Cells("СуммаОбъем").Value.ToString = ДанныеЯчейки_СуммаОбъем Select r.Index).First
                         '----Сумируем УЕО по одинаковым кодам----
-                        Dim СуммаУееО As Nullable(Of Decimal) = (From row In ds.Tables("ВидыИспользования") Where row.Field(Of String)("СуммаОбъем") Like ДанныеЯчейки_СуммаОбъем Select row.Field(Of Decimal?)("УстЕжОбъём")).ToList.Sum
+                        Dim СуммаУееО As Nullable(Of Decimal) = (From row In ds.Tables("ВидыИспользования") Where row.Field(Of String)("СуммаОбъем") Like ДанныеЯчейки_СуммаОбъем And row("КодВидИсп") <> dtGrid.Rows(Номер_Строки_Строчный).Cells("КодВидИсп").Value Select row.Field(Of Decimal?)("УстЕжОбъём")).ToList.Sum
                         ' Sum over Decimal? skips nulls and returns 0 for no rows, so .Value does
                         ' not fail here.
                         objectCell2 = СуммаУееО.Value
                         'Добавляем значение Сумма УеО в строку, Где сумма входит
-                        Dim Номер_Строки_Строчный = (From r As DataGridViewRow In dtGrid.Rows Where r.Cells("СуммаОбъем").Value.ToString = ДанныеЯчейки_СуммаОбъем Select r.Index).First
-                        dtGrid.Rows(Номер_Строки_Строчный).Cells(e.ColumnIndex).Value = Math.Round(objectCell2, 4)
+                        If Номер_Строки_Строчный <> e.RowIndex Then dtGrid.Rows(Номер_Строки_Строчный).Cells(e.ColumnIndex).Value = Math.Round(objectCell2, 4)
 
                     End If
 
@@ -91,7 +91,7 @@ Partial Public Class frmВводЛлот
                     ' row's volume.
                     Dim set_СуммаОбъем As Decimal = Nothing
                     set_СуммаОбъем = dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value
-                    For Each cn In {"Цена_нач_ставка_", "Цена_начальная_", "Цена_аукциона_"}
+                    For Each cn As String In {"Цена_нач_ставка_", "Цена_начальная_", "Цена_аукциона_"}
                         If dtGrid.Rows(e.RowIndex).Cells(cn + vidEd).Value Is DBNull.Value Then Continue For
                         If vidEd = "ед" Then
                             ' Unit to lot means multiplying by the volume. For example, 150 × 20 =
@@ -188,14 +188,14 @@ Partial Public Class frmВводЛлот
                     '--------Cуммируем Цены если первое поле не пустой
                     If ДанныеЯчейки_СуммаЦен <> "" Then
 
-                        '----Сумируем Цены по кодам----
-                        Dim СуммаЦен_ As Nullable(Of Decimal) = (From row In ds.Tables("ВидыИспользования") Where row.Field(Of String)("СуммаЦена") Like ДанныеЯчейки_СуммаЦен Select row.Field(Of Decimal?)(dtGrid.Columns(e.ColumnIndex).Name)).ToList.Sum
-
-                        '----Добавляем значение Сумма УеО в стоб Номер_строки_строчного----
                         Dim Номер_Строки_Значения_Суммы = (From r As DataGridViewRow In dtGrid.Rows Where r.Cells("СуммаЦена").Value.ToString = ДанныеЯчейки_СуммаЦен Select r.Index).First
 
+                        '----Сумируем Цены по кодам, кроме строки суммы----
+                        Dim СуммаЦен_ As Nullable(Of Decimal) = (From row In ds.Tables("ВидыИспользования") Where row.Field(Of String)("СуммаЦена") Like ДанныеЯчейки_СуммаЦен And row("КодВидИсп") <> dtGrid.Rows(Номер_Строки_Значения_Суммы).Cells("КодВидИсп").Value Select row.Field(Of Decimal?)(dtGrid.Columns(e.ColumnIndex).Name)).ToList.Sum
+
+                        '----Добавляем значение Сумма УеО в стоб Номер_строки_строчного----
                         ' A zero subtotal is stored as DBNull, so it shows as an empty cell.
-                        dtGrid.Rows(Номер_Строки_Значения_Суммы).Cells(e.ColumnIndex).Value = IIf((СуммаЦен_ = 0), DBNull.Value, СуммаЦен_)
+                        If Номер_Строки_Значения_Суммы <> e.RowIndex Then dtGrid.Rows(Номер_Строки_Значения_Суммы).Cells(e.ColumnIndex).Value = IIf((СуммаЦен_ = 0), DBNull.Value, СуммаЦен_)
                     Else '---Находим Сумму по Коду 0000---
                         Dim СуммаЦена0000 As Nullable(Of Decimal) = Aggregate x As DataRow In ds.Tables("ВидыИспользования") Where x.Field(Of String)("КодВидИсп") Like "*000000" Into Sum(x.Field(Of Decimal?)(dtGrid.Columns(e.ColumnIndex).Name))
 
