@@ -44,7 +44,7 @@ Partial Public Class frmВводЛлот
 
                 keyNew.Add(cmbox_Лесничество.SelectedValue)
                 m_Команда(cn, "INSERT INTO Лоты (Год, КодСубъектаРФ, КодЛесничестваАук, Аукцион_Дата, Аукцион_Номер, Лот_Номер, КодЛесничества, Договор_Организация, Площадь_га, ВводЦены, ЕстьПобедитель, Цена_нач_ставка_ед, Цена_начальная_ед, Цена_аукциона_ед, Цена_нач_ставка_лот, Цена_начальная_лот, Цена_аукциона_лот) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                          keyNew.Concat({cmbox_Org.Text, sqrl, cmbox_Ed.Text, lotOrgMode, price(txtbox_Price11), price(txtbox_Price12), price(txtbox_Price13), price(txtbox_Price21), price(txtbox_Price22), price(txtbox_Price23)})).ExecuteNonQuery()
+                          keyNew.Concat(New Object() {cmbox_Org.Text, sqrl, cmbox_Ed.Text, lotOrgMode, price(txtbox_Price11), price(txtbox_Price12), price(txtbox_Price13), price(txtbox_Price21), price(txtbox_Price22), price(txtbox_Price23)})).ExecuteNonQuery()
 
                 Dim cols() As String = {"КодВидИсп", "Площадь_га", "УстЕжОбъём", "Цена_нач_ставка_лот", "Цена_начальная_лот", "Цена_аукциона_лот", "Цена_нач_ставка_ед", "Цена_начальная_ед", "Цена_аукциона_ед"}
                 For Each row As DataRow In Параметры.ds.Tables("ВидыИспользования").Select(strFilterData)

@@ -31,7 +31,7 @@ Module Запуск
 
             If frm.mode_ = "edit" Then
                 Dim cmd As New OleDb.OleDbCommand("SELECT * FROM Лоты WHERE Год=? AND КодСубъектаРФ=? AND КодЛесничестваАук=? AND Аукцион_Дата=? AND Аукцион_Номер=? AND Лот_Номер=?", cn)
-                For Each value As Object In {codeYear, codeSub, frm.aukLes, CDate(frm.aukDate), frm.aukNum, CInt(args(4))}
+                For Each value As Object In New Object() {codeYear, codeSub, frm.aukLes, CDate(frm.aukDate), frm.aukNum, CInt(args(4))}
                     cmd.Parameters.AddWithValue("?", value)
                 Next
                 Dim lot As New DataSet

@@ -29,6 +29,15 @@ Partial Public Class frmВводЛлот
         End If
     End Sub
 
+    ''' <summary>
+    ''' Text that is no number fails to parse before CellValidating sees it (Mono parses first), so it
+    ''' gets the same message and mark here; the cell keeps the focus.
+    ''' </summary>
+    Private Sub dtGrid_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dtGrid.DataError
+        dtGrid.Rows(e.RowIndex).ErrorText = "Значение должно быть неотрицательным числом"
+        MsgBox("Значение должно быть неотрицательным числом", MsgBoxStyle.Exclamation, "Ошибка ввода")
+    End Sub
+
     Private Sub dtGrid_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtGrid.CellEndEdit
         ' Clears the row's error mark once editing of a cell finishes.
         dtGrid.Rows(e.RowIndex).ErrorText = String.Empty

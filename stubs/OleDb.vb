@@ -45,14 +45,7 @@ Namespace Global.System.Data.OleDb
             Sqlite = New Global.Mono.Data.Sqlite.SqliteCommand(cmdText, connection.Sqlite)
         End Sub
 
-        ''' <summary>
-        ''' The ? placeholders take these in the order they are added.
-        ''' </summary>
-        Public ReadOnly Property Parameters As Global.Mono.Data.Sqlite.SqliteParameterCollection
-            Get
-                Return Sqlite.Parameters
-            End Get
-        End Property
+        Public ReadOnly Property Parameters As New OleDbParameterCollection With {.Command = Me}
 
         Public Function ExecuteNonQuery() As Integer
             Return Sqlite.ExecuteNonQuery()
@@ -64,6 +57,17 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Sqlite.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' As OleDb's, the parameters take the ? placeholders in the order they are added; names are not used.
+    ''' </summary>
+    Public Class OleDbParameterCollection
+        Friend Command As OleDbCommand
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Command.Sqlite.Parameters.Add(New Global.Mono.Data.Sqlite.SqliteParameter With {.Value = value})
         End Sub
     End Class
 

@@ -69,7 +69,7 @@ Module Helpers
                          frm.dtGrid.CurrentCell = GridRow(frm, codeVid).Cells(column)
                          frm.dtGrid.BeginEdit(True)
                          frm.dtGrid.EditingControl.Text = text
-                         frm.dtGrid.EndEdit()
+                         frm.dtGrid.CurrentCell = GridRow(frm, codeVid).Cells("Вид2")
                      End Sub)
     End Function
 
