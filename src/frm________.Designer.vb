@@ -442,7 +442,7 @@ Partial Class frmВводЛлот
         DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dtGrid.DefaultCellStyle = DataGridViewCellStyle4
         Me.dtGrid.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dtGrid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
+        Me.dtGrid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnKeystrokeOrF2
         Me.dtGrid.EnableHeadersVisualStyles = False
         Me.dtGrid.Location = New System.Drawing.Point(3, 232)
         Me.dtGrid.Margin = New System.Windows.Forms.Padding(3, 0, 3, 3)

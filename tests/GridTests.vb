@@ -71,6 +71,15 @@ Public Class GridTests
     End Sub
 
     <Fact>
+    Public Sub MovingThroughEmptyCells_ShowsNoMessage()
+        Assert.Empty(Boxes(Sub()
+                               frm.dtGrid.CurrentCell = GridRow(frm, "03000000").Cells("Площадь_га")
+                               frm.dtGrid.CurrentCell = GridRow(frm, "02000000").Cells("Площадь_га")
+                           End Sub))
+        Assert.Equal("02000000", frm.dtGrid.CurrentRow.Cells("КодВидИсп").Value)
+    End Sub
+
+    <Fact>
     Public Sub PriceKind_DecidesWhichCellsTakeInput()
         Dim locked = Function(code As String, column As String) GridRow(frm, code).Cells(column).ReadOnly
         Assert.False(locked("03000000", "Цена_начальная_лот"))
