@@ -5,9 +5,11 @@
 Module Helpers
 
     ''' <summary>
-    ''' A new database from src/schema.sql, where Параметры.strBD points.
+    ''' A new database from src/schema.sql, where Параметры.strBD points, and an empty
+    ''' Параметры.ds, as at a new start of the program.
     ''' </summary>
     Public Sub NewDatabase()
+        Параметры.ds = New DataSet
         Параметры.strBD = IO.Path.Combine(IO.Path.GetTempPath(), "Pr6OIPtmp.Tests.mdb")
         IO.File.Delete(Параметры.strBD)
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Параметры.strBD)
