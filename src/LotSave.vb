@@ -7,8 +7,12 @@ Partial Public Class frmВводЛлот
     ''' текст ошибки.
     ''' </summary>
     Public Function m_Save() As String
-        Dim sqrl As Decimal = 0
-        Decimal.TryParse(txtbox_Sqrl.Text, sqrl)
+        Dim number = Function(txt As TextBox) As Decimal
+                         Dim d As Decimal = 0
+                         Decimal.TryParse(txt.Text, d)
+                         Return d
+                     End Function
+        Dim sqrl As Decimal = number(txtbox_Sqrl)
         If Trim(txtbox_NumLot.Text) = "" Then Return "не указан номер лота"
         If Val(txtbox_NumLot.Text) > 32766 Then Return "номер лота не должен превышать 32766"
         If cmbox_Лесничество.SelectedIndex < 0 Then Return "не выбрано лесничество"
@@ -18,11 +22,6 @@ Partial Public Class frmВводЛлот
         Const strKey As String = " WHERE Год=? AND КодСубъектаРФ=? AND КодЛесничестваАук=? AND Аукцион_Дата=? AND Аукцион_Номер=? AND Лот_Номер=?"
         Dim keyNew As New List(Of Object) From {codeYear, codeSub, aukLes, CDate(aukDate), aukNum, CInt(Val(txtbox_NumLot.Text))}
         Dim keyOld As New List(Of Object) From {codeYear, codeSub, aukLes, CDate(aukDate), aukNum, CInt(Val(lotNum)), cdLes_}
-        Dim price = Function(txt As TextBox) As Decimal
-                        Dim d As Decimal = 0
-                        Decimal.TryParse(txt.Text, d)
-                        Return d
-                    End Function
 
         Using cn As New OleDb.OleDbConnection(String.Format(strConnBD, strBD))
             Try
@@ -44,7 +43,7 @@ Partial Public Class frmВводЛлот
 
                 keyNew.Add(cmbox_Лесничество.SelectedValue)
                 m_Команда(cn, "INSERT INTO Лоты (Год, КодСубъектаРФ, КодЛесничестваАук, Аукцион_Дата, Аукцион_Номер, Лот_Номер, КодЛесничества, Договор_Организация, Площадь_га, ВводЦены, ЕстьПобедитель, Цена_нач_ставка_ед, Цена_начальная_ед, Цена_аукциона_ед, Цена_нач_ставка_лот, Цена_начальная_лот, Цена_аукциона_лот) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                          keyNew.Concat(New Object() {cmbox_Org.Text, sqrl, cmbox_Ed.Text, lotOrgMode, price(txtbox_Price11), price(txtbox_Price12), price(txtbox_Price13), price(txtbox_Price21), price(txtbox_Price22), price(txtbox_Price23)})).ExecuteNonQuery()
+                          keyNew.Concat(New Object() {cmbox_Org.Text, sqrl, cmbox_Ed.Text, lotOrgMode, number(txtbox_Price11), number(txtbox_Price12), number(txtbox_Price13), number(txtbox_Price21), number(txtbox_Price22), number(txtbox_Price23)})).ExecuteNonQuery()
 
                 Dim cols() As String = {"КодВидИсп", "Площадь_га", "УстЕжОбъём", "Цена_нач_ставка_лот", "Цена_начальная_лот", "Цена_аукциона_лот", "Цена_нач_ставка_ед", "Цена_начальная_ед", "Цена_аукциона_ед"}
                 For Each row As DataRow In Параметры.ds.Tables("ВидыИспользования").Select(strFilterData)
@@ -58,14 +57,6 @@ Partial Public Class frmВводЛлот
                 cn.Close()
             End Try
         End Using
-    End Function
-
-    Private Function m_Команда(ByVal cn As OleDb.OleDbConnection, ByVal sql As String, ByVal values As IEnumerable(Of Object)) As OleDb.OleDbCommand
-        Dim cmd As New OleDb.OleDbCommand(sql, cn)
-        For Each value As Object In values
-            cmd.Parameters.AddWithValue("?", value)
-        Next
-        Return cmd
     End Function
 
 End Class

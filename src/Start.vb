@@ -30,10 +30,8 @@ Module Запуск
             codeYear = ds.Tables("с_Вход").Rows(0)("Год")
 
             If frm.mode_ = "edit" Then
-                Dim cmd As New OleDb.OleDbCommand("SELECT * FROM Лоты WHERE Год=? AND КодСубъектаРФ=? AND КодЛесничестваАук=? AND Аукцион_Дата=? AND Аукцион_Номер=? AND Лот_Номер=?", cn)
-                For Each value As Object In New Object() {codeYear, codeSub, frm.aukLes, CDate(frm.aukDate), frm.aukNum, CInt(args(4))}
-                    cmd.Parameters.AddWithValue("?", value)
-                Next
+                Dim cmd As OleDb.OleDbCommand = m_Команда(cn, "SELECT * FROM Лоты WHERE Год=? AND КодСубъектаРФ=? AND КодЛесничестваАук=? AND Аукцион_Дата=? AND Аукцион_Номер=? AND Лот_Номер=?",
+                                                         New Object() {codeYear, codeSub, frm.aukLes, CDate(frm.aukDate), frm.aukNum, CInt(args(4))})
                 Dim lot As New DataSet
                 Using da As New OleDb.OleDbDataAdapter(cmd)
                     da.Fill(lot, "Лоты")

@@ -9,4 +9,15 @@ Module m_Functions
         Return d.ToString("\#MM\/dd\/yyyy\#", Globalization.CultureInfo.InvariantCulture)
     End Function
 
+    ''' <summary>
+    ''' Команда с параметрами ?, заполненными значениями по порядку.
+    ''' </summary>
+    Public Function m_Команда(ByVal cn As OleDb.OleDbConnection, ByVal sql As String, ByVal values As IEnumerable(Of Object)) As OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand(sql, cn)
+        For Each value As Object In values
+            cmd.Parameters.AddWithValue("?", value)
+        Next
+        Return cmd
+    End Function
+
 End Module
