@@ -42,9 +42,9 @@ Partial Public Class frmВводЛлот
             sender.Text = Math.Round(tmp, 2)
         ElseIf sender.Name = "txtbox_Sqrl" Then
             sender.Text = Math.Round(tmp, 4)
-            If sender.Text.ToString <> "" Or sender.Text.ToString = "" Then
+            If Math.Round(tmp, 4) > 0 Then
                 ' Per-unit price is the lot price divided by the area, rounded to 2 places. For
-                ' example, 1500 / 2.5 = 600.
+                ' example, 1500 / 2.5 = 600. An empty or zero area skips the division, as in the grid.
                 If Not String.IsNullOrEmpty(txtbox_Price21.Text) Then txtbox_Price11.Text = Math.Round(Me.txtbox_Price21.Text / sender.Text, 2)
                 If Not String.IsNullOrEmpty(txtbox_Price22.Text) Then txtbox_Price12.Text = Math.Round(Me.txtbox_Price22.Text / sender.Text, 2)
                 If Not String.IsNullOrEmpty(txtbox_Price23.Text) Then txtbox_Price13.Text = Math.Round(Me.txtbox_Price23.Text / sender.Text, 2)

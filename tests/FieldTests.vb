@@ -66,6 +66,8 @@ Public Class FieldTests
         Assert.Empty(Enter(frm.txtbox_Sqrl, "2,500049"))
         Assert.Equal("2,5000", frm.txtbox_Sqrl.Text)
         Assert.Equal("400", frm.txtbox_Price12.Text)
+        Assert.Empty(Enter(frm.txtbox_Sqrl, ""))
+        Assert.Equal("400", frm.txtbox_Price12.Text)
     End Sub
 
     <Fact>
