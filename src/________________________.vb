@@ -298,14 +298,14 @@ Partial Public Class frmВводЛлот
 
     ''' <summary>
     ''' Sets the price columns of the kind not selected to 0.0. If the selected text is exactly "За
-    ''' единицу", the лот columns are set; otherwise the ед columns are. Each write raises
+    ''' единицу измерения", the лот columns are set; otherwise the ед columns are. Each write raises
     ''' CellValueChanged unless modeLoading is set.
     ''' </summary>
     Private Sub m_ПочиститьСтолбцыНеИспольз()
         Try
             If IsNothing(cmbox_Ed.SelectedItem) Then Exit Sub
 
-            Dim txt_Edinica_128 As String = IIf(cmbox_Ed.SelectedItem.ToString = "За единицу", "лот", "ед")
+            Dim txt_Edinica_128 As String = IIf(cmbox_Ed.SelectedItem.ToString = "За единицу измерения", "лот", "ед")
 
             For R_Int As Integer = 0 To dtGrid.Rows.Count - 1
                 For Each Cell In {"Цена_нач_ставка_" + txt_Edinica_128, "Цена_начальная_" + txt_Edinica_128, "Цена_аукциона_" + txt_Edinica_128}
