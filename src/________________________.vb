@@ -85,7 +85,7 @@ Partial Public Class frmВводЛлот
                     End If
 
                     '-------Пересчитываем суммы по введённым ценам--------
-                    If dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value.ToString = "" Then Exit Sub
+                    If dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value.ToString = "" OrElse dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value = 0 Then Exit Sub
 
                     ' Each entered price that is present is converted to the other kind using this
                     ' row's volume.
@@ -104,7 +104,7 @@ Partial Public Class frmВводЛлот
                             Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value, val1)
 
                             ' Lot to unit means dividing by the volume. For example, 3000 / 20 =
-                            ' 150. A volume of zero raises an error, which the outer Catch shows.
+                            ' 150. An empty or zero volume has left the handler above.
                             dtGrid.Rows(e.RowIndex).Cells(cn + conVidEd).Value = Math.Round((val0 / val1), 2)
                         End If
 
@@ -170,7 +170,7 @@ Partial Public Class frmВводЛлот
                     '------Точка Пересчет при вводе в УстЕжОбъём также цена за ф. единицу измерения ли лота--------
                     If Cname.Contains(vidEd) Then
                         Dim objectCell4 As Decimal = 0
-                        If dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value Is DBNull.Value Then
+                        If dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value Is DBNull.Value OrElse dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value = 0 Then
                         Else
                             objectCell4 = dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value
 
