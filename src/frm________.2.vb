@@ -19,6 +19,7 @@ Partial Public Class frmВводЛлот
                 cmbox_Org.Items.Clear()
                 cmbox_Org.Items.AddRange(list_Org)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибки")
             Finally
                 cn.Close()
             End Try
