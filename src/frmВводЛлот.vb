@@ -1,4 +1,3 @@
-Imports ADODB
 Imports System.Data.OleDb
 Imports System.Collections.Generic
 
