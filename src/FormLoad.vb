@@ -92,7 +92,7 @@ Partial Public Class frmВводЛлот
                 txtbox_Price22.Text = Price22_
                 txtbox_Price23.Text = Price23_
                 ' True selects the second winner mode, anything else the first.
-                cmbox_WinnerMode.SelectedIndex = IIf(lotOrgMode = True, 1, 0)
+                cmbox_WinnerMode.SelectedIndex = IIf(lotOrgMode, 1, 0)
 
                 checkbox_Empty.Checked = True
             Else

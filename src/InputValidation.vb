@@ -2,7 +2,7 @@ Partial Public Class frmВводЛлот
     Inherits System.Windows.Forms.Form
 
     Private Sub txtbox_NumLot_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtbox_NumLot.Leave
-        If Trim(sender.Text) <> vbNullString AndAlso Trim(sender.Text) <> String.Empty Then
+        If Trim(sender.Text) <> "" Then
             ' Val reads only the leading numeric part, so "40000abc" gives 40000 and is rejected.
             ' Focus is sent back to the box until the number is at most 32766.
             If Val(sender.Text) > 32766 Then
@@ -16,11 +16,11 @@ Partial Public Class frmВводЛлот
         ' Only columns from index 8 on hold amounts; the first eight columns are not checked here.
         If e.ColumnIndex > 7 Then
             dtGrid.Rows(e.RowIndex).ErrorText = ""
-            Dim newInteger As Decimal = 0
+            Dim newValue As Decimal = 0
             ' Empty cells and the new-row placeholder are accepted without parsing.
             If e.FormattedValue.ToString() = "" Then Exit Sub
             If dtGrid.Rows(e.RowIndex).IsNewRow Then Exit Sub
-            If Not Decimal.TryParse(e.FormattedValue.ToString(), newInteger) Or newInteger < 0 Then
+            If Not Decimal.TryParse(e.FormattedValue.ToString(), newValue) Or newValue < 0 Then
                 ' Cancelling keeps the user in the cell until a non-negative number is entered.
                 e.Cancel = True
                 dtGrid.Rows(e.RowIndex).ErrorText = "Значение должно быть неотрицательным числом"
@@ -49,7 +49,7 @@ Partial Public Class frmВводЛлот
     Private Sub dtGrid_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dtGrid.RowPostPaint
         ' Painting any selected row resets selection colours on every row: the first eight columns
         ' and silver cells stay slate gray, the rest turn white.
-        If dtGrid.Rows(e.RowIndex).Selected = True Then
+        If dtGrid.Rows(e.RowIndex).Selected Then
             For Each row As DataGridViewRow In dtGrid.Rows
                 For indCell = 0 To dtGrid.Columns.Count - 1
                     If row.Cells(indCell).Style.BackColor = Color.Silver Or indCell < 8 Then
