@@ -18,10 +18,10 @@ Partial Public Class frmВводЛлот
 
 
 
-    Private Sub txtbox_Price1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbox_Sqrl.KeyPress
-        ' Lets through digits, comma (ASCII 44, the decimal separator here), Enter (13) and
-        ' Backspace (8). Every other key is swallowed.
-        If Asc(e.KeyChar) <> 44 AndAlso Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
+    Private Sub txtbox_Sqrl_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbox_Sqrl.KeyPress
+        ' Lets through digits, the comma (the decimal separator here), Enter and Backspace. Every
+        ' other key is swallowed.
+        If e.KeyChar <> ","c AndAlso e.KeyChar <> ControlChars.Cr AndAlso e.KeyChar <> ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -29,7 +29,7 @@ Partial Public Class frmВводЛлот
     ''' Same filter without the comma, so the lot number takes whole numbers only.
     ''' </summary>
     Private Sub txtbox_NumLot_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbox_NumLot.KeyPress
-        If Asc(e.KeyChar) <> 13 AndAlso Asc(e.KeyChar) <> 8 AndAlso Not IsNumeric(e.KeyChar) Then
+        If e.KeyChar <> ControlChars.Cr AndAlso e.KeyChar <> ControlChars.Back AndAlso Not IsNumeric(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -54,7 +54,7 @@ Partial Public Class frmВводЛлот
 
     Private Sub cmbox_WinnerMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbox_WinnerMode.SelectedIndexChanged
         ' Only the exact text "Есть" counts as having a winner.
-        lotOrgMode = (Me.cmbox_WinnerMode.Text.ToString = "Есть")
+        lotOrgMode = (Me.cmbox_WinnerMode.Text = "Есть")
 
         ' Cell locks are reapplied first, because the winner flag decides whether the auction
         ' price cells are editable.
@@ -74,11 +74,11 @@ Partial Public Class frmВводЛлот
     ''' including rows the grid hides. Nothing for a Decimal is 0, so both text boxes then show "0".
     ''' </summary>
     Private Sub m_НетПобедЧистимЦену()
-        Dim aucataCols As New List(Of String) From {"Цена_аукциона_лот", "Цена_аукциона_ед"}
+        Dim auctionCols As New List(Of String) From {"Цена_аукциона_лот", "Цена_аукциона_ед"}
         Try
-            If Me.cmbox_WinnerMode.Text.ToString <> "Есть" Then
+            If Me.cmbox_WinnerMode.Text <> "Есть" Then
                 For Each rowTmp As DataRow In Параметры.ds.Tables("ВидыИспользования").Rows
-                    For Each col In aucataCols
+                    For Each col In auctionCols
                         rowTmp(col) = DBNull.Value
                     Next
                 Next
@@ -107,13 +107,12 @@ Partial Public Class frmВводЛлот
                 strQuery = "КодСубъектаРФ='" & Параметры.codeSub & "'"
                 If Me.aukLes <> "" And Me.aukLes <> "00" Then
                     strQuery &= " AND КодЛесничества='" & Me.aukLes & "'"
-                Else
                 End If
                 If Me.aukLes = "00" Or Me.aukLes = "" Then
                     strQuery &= " OR КодСубъектаРФ='00'"
                 End If
 
-                dv.RowFilter = strQuery.ToString
+                dv.RowFilter = strQuery
                 .DataSource = dv
                 .DisplayMember = "НаименованиеЛесничества"
                 .ValueMember = "КодЛесничества"
@@ -157,7 +156,7 @@ Partial Public Class frmВводЛлот
                             tmpCol = New DataColumn
                             With tmpCol
                                 .ColumnName = colName
-                                .DataType = Type.GetType("System.Decimal")
+                                .DataType = GetType(Decimal)
                                 .DefaultValue = 0.0
                                 .Unique = False
                             End With
@@ -215,14 +214,14 @@ Partial Public Class frmВводЛлот
     ''' </summary>
     Private Sub m_ИзменитьВидИсп()
 
-        Dim lotMode As String
+        Dim vidEd As String
         Dim orgMode As Boolean
 
         ' Does nothing until a pricing unit is chosen.
         If IsNothing(cmbox_Ed.SelectedItem) Then Return
 
-        lotMode = IIf(Me.cmbox_Ed.SelectedItem.ToString = "За единицу измерения", "ед", "лот")
-        orgMode = (Me.cmbox_WinnerMode.Text.ToString = "Есть")
+        vidEd = IIf(Me.cmbox_Ed.SelectedItem.ToString = "За единицу измерения", "ед", "лот")
+        orgMode = (Me.cmbox_WinnerMode.Text = "Есть")
 
         For i As Integer = 0 To dtGrid.Rows.Count - 1
             ' Rows under code group "01", other than "01000000" itself, get a read-only area.
@@ -239,18 +238,18 @@ Partial Public Class frmВводЛлот
             Dim bDoPrice As Boolean = CBool(dtGrid.Rows(i).Cells("ДоступЦена").Value)
 
             For Each colmn In {"Цена_нач_ставка_", "Цена_начальная_"}
-                For Each lotMode_ In {"ед", "лот"}
+                For Each vidEd_ In {"ед", "лот"}
                     ' A price cell is editable only when the row allows prices and its suffix
                     ' matches the chosen unit.
-                    dtGrid.Rows(i).Cells(colmn & lotMode_).ReadOnly = IIf(Not bDoPrice, True, IIf(lotMode = lotMode_, False, True))
-                    dtGrid.Rows(i).Cells(colmn & lotMode_).Style.BackColor = IIf(Not bDoPrice, Color.Silver, IIf(lotMode = lotMode_, SystemColors.Window, Color.Silver))
+                    dtGrid.Rows(i).Cells(colmn & vidEd_).ReadOnly = IIf(Not bDoPrice, True, IIf(vidEd = vidEd_, False, True))
+                    dtGrid.Rows(i).Cells(colmn & vidEd_).Style.BackColor = IIf(Not bDoPrice, Color.Silver, IIf(vidEd = vidEd_, SystemColors.Window, Color.Silver))
                 Next
             Next
             Dim col As String = "Цена_аукциона_"
-            For Each lotMode_ In {"ед", "лот"}
+            For Each vidEd_ In {"ед", "лот"}
                 ' Auction prices additionally need a winner.
-                dtGrid.Rows(i).Cells(col & lotMode_).ReadOnly = IIf(Not bDoPrice, True, IIf(lotMode = lotMode_, Not orgMode, True))
-                dtGrid.Rows(i).Cells(col & lotMode_).Style.BackColor = IIf(Not bDoPrice, Color.Silver, IIf(lotMode = lotMode_, IIf(orgMode, SystemColors.Window, Color.Silver), Color.Silver))
+                dtGrid.Rows(i).Cells(col & vidEd_).ReadOnly = IIf(Not bDoPrice, True, IIf(vidEd = vidEd_, Not orgMode, True))
+                dtGrid.Rows(i).Cells(col & vidEd_).Style.BackColor = IIf(Not bDoPrice, Color.Silver, IIf(vidEd = vidEd_, IIf(orgMode, SystemColors.Window, Color.Silver), Color.Silver))
             Next
         Next
     End Sub
