@@ -10,14 +10,13 @@ Partial Public Class frmВводЛлот
         If e.RowIndex < 0 Then Exit Sub
         Try
 
-            If modeLoading = True Then Exit Sub
+            If modeLoading Then Exit Sub
 
             ' vidEd is the price kind the user types in, and conVidEd is the kind derived from it.
             ' Any selection other than exactly "За единицу измерения" counts as per lot.
             Dim vidEd As String = IIf(cmbox_Ed.SelectedItem = "За единицу измерения", "ед", "лот")
             Dim conVidEd As String = IIf(cmbox_Ed.SelectedItem = "За единицу измерения", "лот", "ед")
             Dim Cname = dtGrid.Columns(e.ColumnIndex).Name
-            Dim vidIsp = dtGrid.Rows(e.RowIndex).Cells("КодВидИсп").Value.ToString()
 
             If {"УстЕжОбъём", "Площадь_га", "Цена_нач_ставка_ед", "Цена_начальная_ед", "Цена_аукциона_ед", "Цена_нач_ставка_лот", "Цена_начальная_лот", "Цена_аукциона_лот"}.Contains(dtGrid.Columns(e.ColumnIndex).Name) Then
 
@@ -39,13 +38,10 @@ Partial Public Class frmВводЛлот
                     ' cleared. Columns of the entered kind keep their values.
                     If dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value.ToString = "" Or dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value.ToString = "0" Then
 
-                        Dim ЦенаПустая As Boolean = True
                         For Each T In {"Цена_нач_ставка_ед", "Цена_начальная_ед", "Цена_аукциона_ед", "Цена_нач_ставка_лот", "Цена_начальная_лот", "Цена_аукциона_лот"}
                             If Not T.Contains(vidEd) Then '-----столбцы выбранного вида цены не трогаем
-                                If dtGrid.Rows(e.RowIndex).Cells(T).Value.ToString = "" Then
-                                Else
+                                If dtGrid.Rows(e.RowIndex).Cells(T).Value.ToString <> "" Then
                                     dtGrid.Rows(e.RowIndex).Cells(T).Value = DBNull.Value
-                                    ЦенаПустая = False
                                 End If
                             End If
                         Next
@@ -54,33 +50,30 @@ Partial Public Class frmВводЛлот
                         ' Quotes are doubled for the Select filter. If no table row has this code,
                         ' (0) throws, and the outer Catch shows the message.
                         Dim IndexVidRow As Integer = ds.Tables("ВидыИспользования").Rows.IndexOf(ds.Tables("ВидыИспользования").Select(String.Format("КодВидИсп='{0}'", dtGrid.Rows(e.RowIndex).Cells("КодВидИсп").Value.ToString().Replace("'", "''")))(0))
-                        Dim objectCell As Decimal = Nothing
-                        Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString(), objectCell)
-                        ' Column 7 is read as the unit of measure. "кг" rounds to 2 places, for
+                        Dim volume As Decimal = Nothing
+                        Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString(), volume)
+                        ' By the unit of measure: "кг" rounds to 2 places, for
                         ' example 12.3456 → 12.35. "пчелосемья" and "шт" round to whole numbers,
                         ' for example 3.6 → 4. Other units keep the 4-place rounding from
                         ' m_setValue.
-                        If dtGrid.Rows(e.RowIndex).Cells(7).Value.ToString = "кг" Then ds.Tables("ВидыИспользования").Rows(IndexVidRow)(dtGrid.Columns(e.ColumnIndex).Name) = Math.Round(objectCell, 2) Else If {"пчелосемья", "шт"}.Contains(dtGrid.Rows(e.RowIndex).Cells(7).Value.ToString) Then ds.Tables("ВидыИспользования").Rows(IndexVidRow)(dtGrid.Columns(e.ColumnIndex).Name) = Math.Round(objectCell, 0)
+                        If dtGrid.Rows(e.RowIndex).Cells("ЕдИзм").Value.ToString = "кг" Then ds.Tables("ВидыИспользования").Rows(IndexVidRow)(dtGrid.Columns(e.ColumnIndex).Name) = Math.Round(volume, 2) Else If {"пчелосемья", "шт"}.Contains(dtGrid.Rows(e.RowIndex).Cells("ЕдИзм").Value.ToString) Then ds.Tables("ВидыИспользования").Rows(IndexVidRow)(dtGrid.Columns(e.ColumnIndex).Name) = Math.Round(volume, 0)
                     End If
 
                     '------Добавляем значение УЕО в столбец СуммаОбъем------'
-                    Dim ДанныеЯчейки_СуммаОбъем As String = ""
-                    ДанныеЯчейки_СуммаОбъем = dtGrid.Rows(e.RowIndex).Cells("СуммаОбъем").Value.ToString
+                    Dim ДанныеЯчейки_СуммаОбъем As String = dtGrid.Rows(e.RowIndex).Cells("СуммаОбъем").Value.ToString
 
                     ' A non-empty СуммаОбъем groups rows. The first grid row with the same key is
                     ' their subtotal row: the volumes of the other rows are summed into it. The key
                     ' is a Like pattern, so * ? # [ ] in it act as wildcards.
                     If ДанныеЯчейки_СуммаОбъем <> "" Then
 
-                        Dim objectCell2 As Decimal = Nothing
                         Dim Номер_Строки_Строчный = (From r As DataGridViewRow In dtGrid.Rows Where r.Cells("СуммаОбъем").Value.ToString = ДанныеЯчейки_СуммаОбъем Select r.Index).First
                         '----Сумируем УЕО по одинаковым кодам----
-                        Dim СуммаУееО As Nullable(Of Decimal) = (From row In ds.Tables("ВидыИспользования") Where row.Field(Of String)("СуммаОбъем") Like ДанныеЯчейки_СуммаОбъем And row("КодВидИсп") <> dtGrid.Rows(Номер_Строки_Строчный).Cells("КодВидИсп").Value Select row.Field(Of Decimal?)("УстЕжОбъём")).ToList.Sum
+                        Dim СуммаУЕО As Nullable(Of Decimal) = (From row In ds.Tables("ВидыИспользования") Where row.Field(Of String)("СуммаОбъем") Like ДанныеЯчейки_СуммаОбъем And row("КодВидИсп") <> dtGrid.Rows(Номер_Строки_Строчный).Cells("КодВидИсп").Value Select row.Field(Of Decimal?)("УстЕжОбъём")).ToList.Sum
                         ' Sum over Decimal? skips nulls and returns 0 for no rows, so .Value does
                         ' not fail here.
-                        objectCell2 = СуммаУееО.Value
                         'Добавляем значение Сумма УеО в строку, Где сумма входит
-                        If Номер_Строки_Строчный <> e.RowIndex Then dtGrid.Rows(Номер_Строки_Строчный).Cells(e.ColumnIndex).Value = Math.Round(objectCell2, 4)
+                        If Номер_Строки_Строчный <> e.RowIndex Then dtGrid.Rows(Номер_Строки_Строчный).Cells(e.ColumnIndex).Value = Math.Round(СуммаУЕО.Value, 4)
 
                     End If
 
@@ -89,23 +82,21 @@ Partial Public Class frmВводЛлот
 
                     ' Each entered price that is present is converted to the other kind using this
                     ' row's volume.
-                    Dim set_СуммаОбъем As Decimal = Nothing
-                    set_СуммаОбъем = dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value
-                    For Each cn As String In {"Цена_нач_ставка_", "Цена_начальная_", "Цена_аукциона_"}
-                        If dtGrid.Rows(e.RowIndex).Cells(cn + vidEd).Value Is DBNull.Value Then Continue For
+                    For Each colmn As String In {"Цена_нач_ставка_", "Цена_начальная_", "Цена_аукциона_"}
+                        If dtGrid.Rows(e.RowIndex).Cells(colmn + vidEd).Value Is DBNull.Value Then Continue For
                         If vidEd = "ед" Then
                             ' Unit to lot means multiplying by the volume. For example, 150 × 20 =
                             ' 3000.
-                            dtGrid.Rows(e.RowIndex).Cells(cn + conVidEd).Value = Math.Round((dtGrid.Rows(e.RowIndex).Cells(cn + vidEd).Value * dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value), 2)
+                            dtGrid.Rows(e.RowIndex).Cells(colmn + conVidEd).Value = Math.Round((dtGrid.Rows(e.RowIndex).Cells(colmn + vidEd).Value * dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value), 2)
                         Else
-                            Dim val0 As Decimal = Nothing
-                            Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells(cn + vidEd).Value, val0)
-                            Dim val1 As Decimal = Nothing
-                            Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value, val1)
+                            Dim priceLot As Decimal = Nothing
+                            Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells(colmn + vidEd).Value, priceLot)
+                            Dim volume As Decimal = Nothing
+                            Decimal.TryParse(dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value, volume)
 
                             ' Lot to unit means dividing by the volume. For example, 3000 / 20 =
                             ' 150. An empty or zero volume has left the handler above.
-                            dtGrid.Rows(e.RowIndex).Cells(cn + conVidEd).Value = Math.Round((val0 / val1), 2)
+                            dtGrid.Rows(e.RowIndex).Cells(colmn + conVidEd).Value = Math.Round((priceLot / volume), 2)
                         End If
 
                         '------Выбираем случаи, где ХотяБыОдиКодг 000000------'
@@ -113,31 +104,31 @@ Partial Public Class frmВводЛлот
 
                             ' Rows whose code ends in "000000" are the top-level rows. The sum of
                             ' the entered kind over them is the lot total shown in the text boxes.
-                            Dim СуммаЦен As Nullable(Of Decimal) = Aggregate x As DataRow In ds.Tables("ВидыИспользования") Where x.Field(Of String)("КодВидИсп") Like "*000000" Into Sum(x.Field(Of Decimal?)(cn + vidEd))
-                            Dim objectCell3 As Decimal = СуммаЦен.Value
+                            Dim СуммаЦен As Nullable(Of Decimal) = Aggregate x As DataRow In ds.Tables("ВидыИспользования") Where x.Field(Of String)("КодВидИсп") Like "*000000" Into Sum(x.Field(Of Decimal?)(colmn + vidEd))
+                            Dim total As Decimal = СуммаЦен.Value
 
-                            If cn.Contains("Цена_нач_ставка") Then
+                            If colmn.Contains("Цена_нач_ставка") Then
                                 If vidEd = "ед" Then
-                                    Price11_ = objectCell3
+                                    Price11_ = total
                                     txtbox_Price11.Text = Math.Round(Price11_, 2)
                                 Else
-                                    Price21_ = objectCell3
+                                    Price21_ = total
                                     txtbox_Price21.Text = Math.Round(Price21_, 2)
                                 End If
-                            ElseIf cn.Contains("Цена_начальная") Then
+                            ElseIf colmn.Contains("Цена_начальная") Then
                                 If vidEd = "ед" Then
-                                    Price12_ = objectCell3
+                                    Price12_ = total
                                     txtbox_Price12.Text = Math.Round(Price12_, 2)
                                 Else
-                                    Price22_ = objectCell3
+                                    Price22_ = total
                                     txtbox_Price22.Text = Math.Round(Price22_, 2)
                                 End If
-                            ElseIf cn.Contains("Цена_аукциона") Then
+                            ElseIf colmn.Contains("Цена_аукциона") Then
                                 If vidEd = "ед" Then
-                                    Price13_ = objectCell3
+                                    Price13_ = total
                                     txtbox_Price13.Text = Math.Round(Price13_, 2)
                                 Else
-                                    Price23_ = objectCell3
+                                    Price23_ = total
                                     txtbox_Price23.Text = Math.Round(Price23_, 2)
                                 End If
                             End If
@@ -153,7 +144,7 @@ Partial Public Class frmВводЛлот
                     Dim ВидИсп As String = dtGrid.Rows(e.RowIndex).Cells("КодВидИсп").Value.ToString()
 
                     '---Исключаем события для ст и сел.хоз угодий с зем.участков---'
-                    If {"14", "33"}.Contains(Mid(ВидИсп, 1, 2)) And {"14000000", "33000000"}.Contains(ВидИсп) = False Then '---Или 14, или 33 Ищем 14000000 или 33000000
+                    If {"14", "33"}.Contains(Mid(ВидИсп, 1, 2)) And Not {"14000000", "33000000"}.Contains(ВидИсп) Then '---Или 14, или 33 Ищем 14000000 или 33000000
 
                         Dim ВидПодСтр As String = IIf(Mid(ВидИсп, 1, 2) = "14", "14000000", "33000000")
 
@@ -165,25 +156,24 @@ Partial Public Class frmВводЛлот
 
                     '----------Исключаем_События_ПодСтроки_Всего
                     '/Заменяем относительные стоб на строковые
-                    Dim ColMass As String = dtGrid.Columns(e.ColumnIndex).Name.ToString.Replace(IIf(dtGrid.Columns(e.ColumnIndex).Name.Contains("лот"), "лот", "ед"), IIf(dtGrid.Columns(e.ColumnIndex).Name.Contains("лот"), "ед", "лот"))
+                    Dim conCname As String = dtGrid.Columns(e.ColumnIndex).Name.Replace(IIf(dtGrid.Columns(e.ColumnIndex).Name.Contains("лот"), "лот", "ед"), IIf(dtGrid.Columns(e.ColumnIndex).Name.Contains("лот"), "ед", "лот"))
 
                     '------Точка Пересчет при вводе в УстЕжОбъём также цена за ф. единицу измерения ли лота--------
                     If Cname.Contains(vidEd) Then
-                        Dim objectCell4 As Decimal = 0
+                        Dim volume As Decimal = 0
                         If dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value Is DBNull.Value OrElse dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value = 0 Then
                         Else
-                            objectCell4 = dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value
+                            volume = dtGrid.Rows(e.RowIndex).Cells("УстЕжОбъём").Value
 
                             ' An empty price counts as 0.
-                            Dim objectCellClumn As Decimal = IIf(dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is DBNull.Value, 0, dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
-                            dtGrid.Rows(e.RowIndex).Cells(ColMass).Value = Math.Round(IIf(dtGrid.Columns(e.ColumnIndex).Name.Contains("ед"), objectCellClumn * objectCell4, objectCellClumn / objectCell4), 2)
+                            Dim price As Decimal = IIf(dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is DBNull.Value, 0, dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+                            dtGrid.Rows(e.RowIndex).Cells(conCname).Value = Math.Round(IIf(dtGrid.Columns(e.ColumnIndex).Name.Contains("ед"), price * volume, price / volume), 2)
                         End If
                     End If
 
                     ' Rows with a СуммаЦена key add their price into their group's subtotal row.
                     ' Other rows feed the top-level totals.
-                    Dim ДанныеЯчейки_СуммаЦен As String = ""
-                    ДанныеЯчейки_СуммаЦен = dtGrid.Rows(e.RowIndex).Cells("СуммаЦена").Value.ToString
+                    Dim ДанныеЯчейки_СуммаЦен As String = dtGrid.Rows(e.RowIndex).Cells("СуммаЦена").Value.ToString
 
                     '--------Cуммируем Цены если первое поле не пустой
                     If ДанныеЯчейки_СуммаЦен <> "" Then
@@ -199,7 +189,7 @@ Partial Public Class frmВводЛлот
                     Else '---Находим Сумму по Коду 0000---
                         Dim СуммаЦена0000 As Nullable(Of Decimal) = Aggregate x As DataRow In ds.Tables("ВидыИспользования") Where x.Field(Of String)("КодВидИсп") Like "*000000" Into Sum(x.Field(Of Decimal?)(dtGrid.Columns(e.ColumnIndex).Name))
 
-                        Dim val4 As Decimal = 0
+                        Dim area As Decimal = 0
                         If dtGrid.Columns(e.ColumnIndex).Name.Contains("Цена_нач_ставка") Then
                             If dtGrid.Columns(e.ColumnIndex).Name.Contains("лот") Then
                                 Price21_ = СуммаЦена0000.Value
@@ -209,14 +199,14 @@ Partial Public Class frmВводЛлот
                                 ' txtbox_Sqrl. For example, 50000 / 25 = 2000. The check for a
                                 ' value above 0 skips the division when the area is empty, not a
                                 ' number, zero or negative.
-                                If Decimal.TryParse(txtbox_Sqrl.Text.ToString, val4) Then If val4 > 0 Then txtbox_Price11.Text = Math.Round(Price21_ / val4, 2)
+                                If Decimal.TryParse(txtbox_Sqrl.Text, area) Then If area > 0 Then txtbox_Price11.Text = Math.Round(Price21_ / area, 2)
                             End If
                         ElseIf dtGrid.Columns(e.ColumnIndex).Name.Contains("Цена_начальная") Then
                             If dtGrid.Columns(e.ColumnIndex).Name.Contains("лот") Then
                                 Price22_ = СуммаЦена0000.Value
                                 txtbox_Price22.Text = Math.Round(Price22_, 2)
 
-                                If Decimal.TryParse(txtbox_Sqrl.Text.ToString, val4) Then If val4 > 0 Then txtbox_Price12.Text = Math.Round(Price22_ / val4, 2)
+                                If Decimal.TryParse(txtbox_Sqrl.Text, area) Then If area > 0 Then txtbox_Price12.Text = Math.Round(Price22_ / area, 2)
                             End If
 
                         ElseIf dtGrid.Columns(e.ColumnIndex).Name.Contains("Цена_аукциона") Then
@@ -224,7 +214,7 @@ Partial Public Class frmВводЛлот
                                 Price23_ = СуммаЦена0000.Value
                                 txtbox_Price23.Text = Math.Round(Price23_, 2)
 
-                                If Decimal.TryParse(txtbox_Sqrl.Text.ToString, val4) Then If val4 > 0 Then txtbox_Price13.Text = Math.Round(Price23_ / val4, 2)
+                                If Decimal.TryParse(txtbox_Sqrl.Text, area) Then If area > 0 Then txtbox_Price13.Text = Math.Round(Price23_ / area, 2)
 
                             End If
                         End If
@@ -249,17 +239,17 @@ Partial Public Class frmВводЛлот
     ''' exception is ignored.
     ''' </summary>
     Private Sub m_setValue(rInd As Integer, cInd As Integer)
-        Dim val2 As Decimal = Nothing
+        Dim cellValue As Decimal = Nothing
 
-        Dim int_Num As Integer = 0
+        Dim digits As Integer = 0
         Try
             If ds.Tables.Contains("ВидыИспользования") Then
                 If dtGrid.Rows(rInd).Cells(cInd).Value.ToString = "" Then Exit Sub
-                If {"УстЕжОбъём", "Площадь_га"}.Contains(dtGrid.Columns(cInd).Name) Then int_Num = 4 Else int_Num = 2
+                If {"УстЕжОбъём", "Площадь_га"}.Contains(dtGrid.Columns(cInd).Name) Then digits = 4 Else digits = 2
 
                 Dim rowIndex As Integer = ds.Tables("ВидыИспользования").Rows.IndexOf(ds.Tables("ВидыИспользования").Select(String.Format("КодВидИсп='{0}'", dtGrid.Rows(rInd).Cells("КодВидИсп").Value.ToString().Replace("'", "''")))(0))
-                Decimal.TryParse(dtGrid.Rows(rInd).Cells(cInd).Value.ToString(), val2)
-                ds.Tables("ВидыИспользования").Rows(rowIndex)(dtGrid.Columns(cInd).Name) = Math.Round(val2, int_Num)
+                Decimal.TryParse(dtGrid.Rows(rInd).Cells(cInd).Value.ToString(), cellValue)
+                ds.Tables("ВидыИспользования").Rows(rowIndex)(dtGrid.Columns(cInd).Name) = Math.Round(cellValue, digits)
             End If
 
         Catch ex As Exception
@@ -305,10 +295,10 @@ Partial Public Class frmВводЛлот
         Try
             If IsNothing(cmbox_Ed.SelectedItem) Then Exit Sub
 
-            Dim txt_Edinica_128 As String = IIf(cmbox_Ed.SelectedItem.ToString = "За единицу измерения", "лот", "ед")
+            Dim conVidEd As String = IIf(cmbox_Ed.SelectedItem.ToString = "За единицу измерения", "лот", "ед")
 
             For R_Int As Integer = 0 To dtGrid.Rows.Count - 1
-                For Each Cell In {"Цена_нач_ставка_" + txt_Edinica_128, "Цена_начальная_" + txt_Edinica_128, "Цена_аукциона_" + txt_Edinica_128}
+                For Each Cell In {"Цена_нач_ставка_" + conVidEd, "Цена_начальная_" + conVidEd, "Цена_аукциона_" + conVidEd}
                     dtGrid.Rows(R_Int).Cells(Cell).Value = 0.0
                 Next
             Next
